@@ -39,13 +39,13 @@ Public Class CompanyForm
             ' updated.
             Dim where2 As String(,) = {{"name", cname}, {"npwp", cnpwp}, {"address", caddr}}
             DbSqliteModule.DbUpdate(tblName, data, where2)
-            UpdateMdiParent("CompanyToolStripStatusLabel", txtName.Text)
+            UpdateMdiParent("ToolStripStatusLabelCompany", txtName.Text)
             strBar = "Sukses Diperbarui" : strMsg = "Data telah berhasil diperbarui"
             MessageBox.Show(strMsg, strBar, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             Dim data As String(,) = {{"name", txtName.Text}, {"npwp", txtNPWP.Text}, {"address", txtAddr.Text}}
             DbSqliteModule.DbInsert(tblName, data)
-            UpdateMdiParent("CompanyToolStripStatusLabel", txtName.Text)
+            UpdateMdiParent("ToolStripStatusLabelCompany", txtName.Text)
             strBar = "Sukses Disimpan" : strMsg = "Data telah berhasil disimpan"
             MessageBox.Show(strMsg, strBar, System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -148,7 +148,7 @@ Public Class IncomeTaxListForm
 
         ' DATE_PERIOD is split on a space. The first part is a month name read by GetMonthNumber
         ' with "ID", and the second is the year.
-        Dim date_period() As String = DATE_PERIOD.Split(" ")
+        Dim date_period() As String = FunctionModule.DATE_PERIOD.Split(" ")
 
         ' The period filter applies only when the Show box holds "Berdasarkan Periode". "Semua
         ' Data" shows every period.
@@ -716,9 +716,8 @@ Public Class IncomeTaxListForm
             Dim downloadRange As Microsoft.Office.Interop.Excel.Range = Nothing
 
             Try
-                Const IDEXCEL As String = "00024500-0000-0000-C000-000000000046"
                 ' Instantiate Excel and start a new workbook.
-                excelApp = DirectCast(Activator.CreateInstance(System.Type.GetTypeFromCLSID(New Guid(IDEXCEL))), Microsoft.Office.Interop.Excel.Application)
+                excelApp = DirectCast(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
                 ' With alerts off, SaveAs below overwrites an existing file chosen in the dialog
                 ' without asking.
                 excelApp.AlertBeforeOverwriting = False

@@ -131,7 +131,7 @@ Module XmlModule
         Dim cpf As String = "Impor Berhasil"
         Dim msg_ As String = "Data Anda berhasil diimpor"
         If (filename = "ScanQRCode") Then
-            If (IncomeTaxInputForm.CheckBoxMessageBarcode.CheckState = True) Then
+            If (IncomeTaxInputForm.CheckBoxMessageBarcode.Checked = True) Then
                 MessageBox.Show(msg_, cpf, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         Else

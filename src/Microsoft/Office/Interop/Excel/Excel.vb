@@ -89,4 +89,58 @@ Namespace Global.Microsoft.Office.Interop.Excel
         As <MarshalAsAttribute(UnmanagedType.Interface)> Workbook
     End Interface
 
+    ''' <summary>
+    ''' Excel's application object. It is dispatch-only, so calls go by the DispIds below.
+    ''' </summary>
+    <ComImportAttribute(), TypeIdentifierAttribute(), GuidAttribute("000208D5-0000-0000-C000-000000000046"), _
+     InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)> _
+    Public Interface Application
+        <DispIdAttribute(930)> _
+        Property AlertBeforeOverwriting() As Boolean
+        <DispIdAttribute(343)> _
+        Property DisplayAlerts() As Boolean
+        <DispIdAttribute(572)> _
+        ReadOnly Property Workbooks() As <MarshalAsAttribute(UnmanagedType.Interface)> Workbooks
+        <DispIdAttribute(308)> _
+        ReadOnly Property ActiveWorkbook() As <MarshalAsAttribute(UnmanagedType.Interface)> Workbook
+        <DispIdAttribute(302)> _
+        Sub Quit()
+    End Interface
+
+    ''' <summary>
+    ''' A workbook as Workbooks.Add returns it. It shares _Workbook's IID.
+    ''' </summary>
+    <ComImportAttribute(), GuidAttribute("000208DA-0000-0000-C000-000000000046"), TypeIdentifierAttribute()> _
+    Public Interface Workbook
+        Inherits _Workbook
+        ''' <summary>
+        ''' VB ignores OptionalAttribute on members declared in source, so the call with a file name
+        ''' and a format only needs this overload.
+        ''' </summary>
+        <DispIdAttribute(1925)> _
+        Overloads Sub SaveAs(<InAttribute, MarshalAsAttribute(UnmanagedType.Struct)> ByVal Filename As Object, _
+                             <InAttribute, MarshalAsAttribute(UnmanagedType.Struct)> ByVal FileFormat As Object)
+    End Interface
+
+    ''' <summary>
+    ''' Adds to Workbooks above: VB ignores OptionalAttribute on members declared in source, so Add()
+    ''' with no template needs this overload.
+    ''' </summary>
+    Partial Public Interface Workbooks
+        <DispIdAttribute(181), LCIDConversionAttribute(0)> _
+        Function Add() As <MarshalAsAttribute(UnmanagedType.Interface)> Workbook
+    End Interface
+
+    ''' <summary>
+    ''' A worksheet. It is dispatch-only, so calls go by the DispIds below.
+    ''' </summary>
+    <ComImportAttribute(), TypeIdentifierAttribute(), GuidAttribute("000208D8-0000-0000-C000-000000000046"), _
+     InterfaceTypeAttribute(ComInterfaceType.InterfaceIsIDispatch)> _
+    Public Interface Worksheet
+        <DispIdAttribute(238)> _
+        ReadOnly Property Cells() As <MarshalAsAttribute(UnmanagedType.Interface)> Range
+        <DispIdAttribute(241)> _
+        ReadOnly Property Columns() As <MarshalAsAttribute(UnmanagedType.Interface)> Range
+    End Interface
+
 End Namespace
