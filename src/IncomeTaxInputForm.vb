@@ -10,6 +10,9 @@ Public Class IncomeTaxInputForm
 
     Private Sub IncomeTaxInputScanForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LoadListViewFiles()
+        ' The list's Webcam item chooses the tab before the form exists, so no tab change loads
+        ' the cameras.
+        If TabControl1.SelectedIndex = 2 Then LoadDeviceCamera()
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
@@ -103,9 +106,9 @@ Public Class IncomeTaxInputForm
             With ListView1
                 For Each item As ListViewItem In .CheckedItems
                     For i As Integer = 0 To listFiles.Count - 1
-                        ' The full path in listFiles is found by its ending "\name". Only the
-                        ' first match is removed.
-                        If listFiles(i).Contains("\" & item.SubItems(1).Text) Then
+                        ' The full path in listFiles is found by its ending separator and name.
+                        ' Only the first match is removed.
+                        If listFiles(i).Contains(Path.DirectorySeparatorChar & item.SubItems(1).Text) Then
                             listFiles.RemoveAt(i)
                             Exit For
                         End If
@@ -157,7 +160,7 @@ Public Class IncomeTaxInputForm
             If cnt > 0 Then
                 For Each item As ListViewItem In ListView1.CheckedItems
                     For i As Integer = 0 To listFiles.Count - 1
-                        If listFiles(i).Contains("\" & item.SubItems(1).Text) Then
+                        If listFiles(i).Contains(Path.DirectorySeparatorChar & item.SubItems(1).Text) Then
                             Dim origin As String = listFiles(i).ToString
                             Dim extensi As String = Path.GetExtension(origin).ToLower
                             Dim filename As String = Path.GetFileName(origin)
