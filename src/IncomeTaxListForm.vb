@@ -342,10 +342,11 @@ Public Class IncomeTaxListForm
                 Next
             End If
 
-            ' Adding items can raise ItemChecked. With the flag off, the handler restores each
-            ' row's tick from SelectedListRows instead of changing the list, so picks survive
-            ' paging and reloads.
+            ' Each row's tick is restored from SelectedListRows, so picks survive paging and
+            ' reloads. Adding items can raise ItemChecked (not under Mono); with the flag off, the
+            ' handler then does the same instead of changing the list.
             ItemChecked = False
+            item.Checked = ArrayExists(SelectedListRows.ToArray(), item.Text)
             ListView1.Items.Add(item)
         Next
         ' Turned back on only after all rows are in, so ticks by the user update SelectedListRows

@@ -4,16 +4,6 @@ Imports System.IO
 Public Class ImportTests
     Inherits ProgramTest
 
-    ''' <summary>Opens the list, then the input form on the tab its menu item chooses.</summary>
-    Private Sub OpenInput(item As Func(Of ToolStripMenuItem))
-        StartLoggedIn()
-        Ui.Run(Sub()
-                   Forms.MDIParent.RibbonButtonTaxIncome.PerformClick()
-                   item().PerformClick()
-                   Assert.True(Forms.IncomeTaxInputForm.Visible)
-               End Sub)
-    End Sub
-
     ''' <summary>Adds the files through the open dialog and ticks them all.</summary>
     Private Sub AddFiles(ParamArray files As String())
         For Each file In files
@@ -38,13 +28,6 @@ Public Class ImportTests
     Private Function FileStatus() As String()
         Return Ui.Run(Function() Forms.IncomeTaxInputForm.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text & ": " & i.SubItems(2).Text).ToArray())
     End Function
-
-    Private Sub PressEnterWith(text As String)
-        Ui.Run(Sub()
-                   Forms.IncomeTaxInputForm.TextBoxContentBarcode.Text = text
-                   Ui.Raise(Forms.IncomeTaxInputForm.TextBoxContentBarcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-               End Sub)
-    End Sub
 
     <Fact>
     Public Sub ImportFromPngAndPdfFiles()

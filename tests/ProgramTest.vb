@@ -89,6 +89,23 @@ Public MustInherit Class ProgramTest
         End Using
     End Sub
 
+    ''' <summary>Opens the list, then the input form on the tab its menu item chooses.</summary>
+    Protected Sub OpenInput(item As Func(Of ToolStripMenuItem))
+        StartLoggedIn()
+        Ui.Run(Sub()
+                   Forms.MDIParent.RibbonButtonTaxIncome.PerformClick()
+                   item().PerformClick()
+                   Assert.True(Forms.IncomeTaxInputForm.Visible)
+               End Sub)
+    End Sub
+
+    Protected Sub PressEnterWith(text As String)
+        Ui.Run(Sub()
+                   Forms.IncomeTaxInputForm.TextBoxContentBarcode.Text = text
+                   Ui.Raise(Forms.IncomeTaxInputForm.TextBoxContentBarcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+               End Sub)
+    End Sub
+
     Protected Function Query(sql As String) As DataTable
         Return Ui.Run(Function() DbSLoadDataQuery(sql))
     End Function

@@ -48,14 +48,14 @@ Public Class SetupTests
                    Assert.Equal("PT CONTOH MAKMUR", Forms.MDIParent.ToolStripStatusLabelCompany.Text)
                    Assert.False(form.txtName.Enabled)
                    form.ToolStripButtonUpdate.PerformClick()
-                   form.txtAddr.Text = "BANDUNG"
+                   form.txtAddr.Text = "JL. MAS'UD BANDUNG"
                    form.ToolStripButtonSave.PerformClick()
                End Sub)
         Assert.Contains("Sukses Disimpan|Data telah berhasil disimpan", Ui.ShownSince(seen))
         Assert.Contains("Sukses Diperbarui|Data telah berhasil diperbarui", Ui.ShownSince(seen))
         Dim company = Query("SELECT name, npwp, address FROM tbl_company")
         Assert.Equal(1, company.Rows.Count)
-        Assert.Equal({"PT CONTOH MAKMUR", CompanyNpwp, "BANDUNG"}, company.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
+        Assert.Equal({"PT CONTOH MAKMUR", CompanyNpwp, "JL. MAS'UD BANDUNG"}, company.Rows(0).ItemArray.Select(Function(v) v.ToString()).ToArray())
     End Sub
 
     <Fact>
