@@ -10,9 +10,9 @@ Public Class IncomeTaxInputForm
 
     Private Sub IncomeTaxInputScanForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         LoadListViewFiles()
-        ' The list's Webcam item chooses the tab before the form exists, so no tab change loads
-        ' the cameras.
-        If TabControl1.SelectedIndex = 2 Then LoadDeviceCamera()
+        ' The list's menu items choose the tab before the form exists, so its change handler has
+        ' not run for the Scanner and Webcam tabs.
+        If TabControl1.SelectedIndex > 0 Then TabControl1_SelectedIndexChanged(sender, e)
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabControl1.SelectedIndexChanged
