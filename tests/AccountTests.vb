@@ -54,7 +54,8 @@ Public Class AccountTests
     Public Sub WrongEntriesAreRefused(which As String, old As String, [new] As String, retyped As String, field As String, message As String)
         StartLoggedIn()
         Dim dialog As Func(Of Form) = Function() If(which = "ChUsername", CType(Forms.ChangeUsernameForm, Form), Forms.ChangePasswordForm)
-        Dim posted = OpenAndFill(Function() CType(GetType(MDIParent).GetProperty("RibbonOrbMenuItem" & which, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Forms.MDIParent), RibbonOrbMenuItem), dialog, old, [new], retyped)
+        Dim item As Func(Of RibbonOrbMenuItem) = Function() If(which = "ChUsername", Forms.MDIParent.RibbonOrbMenuItemChUsername, Forms.MDIParent.RibbonOrbMenuItemChPassword)
+        Dim posted = OpenAndFill(item, dialog, old, [new], retyped)
         Ui.Run(Sub()
                    CType(dialog().Controls("OK"), Button).PerformClick()
                    Assert.Equal(message, ErrorOf(dialog(), dialog().Controls(field)))
@@ -62,7 +63,7 @@ Public Class AccountTests
                    dialog().Close()
                End Sub)
         Ui.Finish(posted)
-        Assert.Equal(1, Query("SELECT COUNT(*) FROM tbl_user WHERE username = 'admin' AND password = 'YWRtaW4='").Rows(0)(0))
+        Assert.Equal(1, Query("SELECT COUNT(*) FROM tbl_user WHERE username = @p0 AND password = @p1", "admin", EncodeBase64("admin")).Rows(0)(0))
     End Sub
 
 End Class

@@ -67,7 +67,7 @@ Public Class ImportTests
     ''' <summary>Each refusal of XmlModule, and an unreadable QR code, in one batch.</summary>
     <Fact>
     Public Sub EachRefusalIsReportedPerFile()
-        Execute("INSERT INTO faktur_pm (kdJenisTransaksi, fgPengganti, nomorFaktur) VALUES ('01', '0', @p0)", "0012600000001")
+        Execute("INSERT INTO faktur_pm (kdJenisTransaksi, fgPengganti, nomorFaktur) VALUES (@p0, @p1, @p2)", "01", "0", "0012600000001")
         OpenInput(Function() Forms.IncomeTaxListForm.FileScanPDFImageToolStripMenuItem)
         AddFiles(QrPng(UrlOf("tidakada"), "unknown.png"),
                  QrPng(Invoice("0012600000002", buyer:="019999999999000"), "npwp.png"),
@@ -88,7 +88,7 @@ Public Class ImportTests
     <Fact>
     Public Sub TrialStoresAtMostFiftyInvoices()
         For i = 1 To 49
-            Execute("INSERT INTO tbl_faktur (status) VALUES ('new')")
+            Execute("INSERT INTO tbl_faktur (status) VALUES (@p0)", "new")
         Next
         OpenInput(Function() Forms.IncomeTaxListForm.BarcodeScannerToolStripMenuItem)
         AddFiles(QrPng(Invoice("0012612345678"), "a.png"), QrPng(Invoice("0012612345679"), "b.png"))
@@ -96,7 +96,7 @@ Public Class ImportTests
         Ui.Run(Sub() Forms.IncomeTaxInputForm.ToolStripButtonSave.PerformClick())
         Assert.Contains("Simpan Data|Batas menyimpan 1 data lagi." & vbCrLf & "Masukkan lisensi untuk dapat menyimpan data.", Ui.ShownSince(seen))
         Assert.Equal(49, Count("tbl_faktur"))
-        Execute("INSERT INTO tbl_faktur (status) VALUES ('new')")
+        Execute("INSERT INTO tbl_faktur (status) VALUES (@p0)", "new")
         seen = Ui.Shown.Count
         PressEnterWith(Invoice("0012612345680"))
         Assert.Contains("Simpan Data|Tidak dapat menyimpan lebih dari 50 data.", Ui.ShownSince(seen))

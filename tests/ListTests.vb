@@ -178,7 +178,7 @@ Public Class ListTests
     End Sub
 
     Private Sub AssertExportedAndUnticked()
-        Assert.Equal(2, Query("SELECT COUNT(*) FROM tbl_faktur WHERE status = 'exported'").Rows(0)(0))
+        Assert.Equal(2, Query("SELECT COUNT(*) FROM tbl_faktur WHERE status = @p0", "exported").Rows(0)(0))
         Assert.Equal(0, Ticked())
         Assert.Equal("exported", Ui.Run(Function() Forms.IncomeTaxListForm.ListView1.Items(0).SubItems(15).Text))
     End Sub

@@ -78,16 +78,28 @@ Public MustInherit Class ProgramTest
 
     ''' <summary>Puts test data straight into the database, values as @p0, @p1, ...</summary>
     Protected Sub Execute(sql As String, ParamArray values As Object())
-        Using conn As New SQLiteConnection("Data Source=" & Folder & "/sefa.db")
-            conn.Open()
-            Using cmd As New SQLiteCommand(sql, conn)
-                For i As Integer = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
+        Using conn As New SQLiteConnection("Data Source=" & Folder & "/sefa.db"), cmd = Command(conn, sql, values)
+            cmd.ExecuteNonQuery()
         End Using
     End Sub
+
+    ''' <summary>Reads the database straight, values as @p0, @p1, ...</summary>
+    Protected Function Query(sql As String, ParamArray values As Object()) As DataTable
+        Dim table As New DataTable()
+        Using conn As New SQLiteConnection("Data Source=" & Folder & "/sefa.db"), cmd = Command(conn, sql, values)
+            table.Load(cmd.ExecuteReader())
+        End Using
+        Return table
+    End Function
+
+    Private Shared Function Command(conn As SQLiteConnection, sql As String, values As Object()) As SQLiteCommand
+        conn.Open()
+        Dim cmd As New SQLiteCommand(sql, conn)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
+    End Function
 
     ''' <summary>Opens the list, then the input form on the tab its menu item chooses.</summary>
     Protected Sub OpenInput(item As Func(Of ToolStripMenuItem))
@@ -105,10 +117,6 @@ Public MustInherit Class ProgramTest
                    Ui.Raise(Forms.IncomeTaxInputForm.TextBoxContentBarcode, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                End Sub)
     End Sub
-
-    Protected Function Query(sql As String) As DataTable
-        Return Ui.Run(Function() DbSLoadDataQuery(sql))
-    End Function
 
     Protected Function Count(table As String) As Integer
         Return Ui.Run(Function() DbCount(table))
@@ -138,8 +146,10 @@ Public MustInherit Class ProgramTest
         Dim server = Process.Start(New ProcessStartInfo("mono", "EFakturServer.exe " & port & " " & ServerFolder) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Bin})
         server.StandardOutput.ReadLine()
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() server.Kill()
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                           server.Kill()
+                                                           Directory.Delete(ServerFolder, True)
+                                                       End Sub
         Return port
     End Function
 

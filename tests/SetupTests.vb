@@ -101,7 +101,7 @@ Public Class SetupTests
                    Assert.Equal("Budi S.", form.ListView1.Items(0).SubItems(2).Text)
                End Sub)
         Assert.Contains("Simpan Data|Data berhasil disimpan", Ui.ShownSince(seen))
-        Assert.Equal(EncodeBase64("baru"), Query("SELECT password FROM tbl_user WHERE username = 'budi'").Rows(0)(0))
+        Assert.Equal(EncodeBase64("baru"), Query("SELECT password FROM tbl_user WHERE username = @p0", "budi").Rows(0)(0))
         Ui.Run(Sub()
                    Forms.UserForm.ListView1.Items(0).Checked = True
                    Forms.UserForm.ToolStripButtonDelete.PerformClick()

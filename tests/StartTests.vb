@@ -45,8 +45,8 @@ Public Class StartTests
 
     <Fact>
     Public Sub LoginOfAnotherUserShowsTheCompanyButNotUserSetup()
-        Execute("INSERT INTO tbl_user (username, password, fullname) VALUES ('budi', @p0, 'Budi')", EncodeBase64("rahasia"))
-        Execute("INSERT INTO tbl_company (name, npwp, address) VALUES ('PT CONTOH MAKMUR', @p0, 'JAKARTA')", CompanyNpwp)
+        Execute("INSERT INTO tbl_user (username, password, fullname) VALUES (@p0, @p1, @p2)", "budi", EncodeBase64("rahasia"), "Budi")
+        Execute("INSERT INTO tbl_company (name, npwp, address) VALUES (@p0, @p1, @p2)", "PT CONTOH MAKMUR", CompanyNpwp, "JAKARTA")
         StartProgram()
         Login("budi", "rahasia")
         Ui.Run(Sub()
