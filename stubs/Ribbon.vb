@@ -22,24 +22,14 @@ Namespace Global.System.Windows.Forms
             MyBase.InsertItem(index, item) : _attach(item, True)
         End Sub
 
-        Protected Overrides Sub SetItem(index As Integer, item As T)
-            _attach(Me(index), False) : MyBase.SetItem(index, item) : _attach(item, True)
-        End Sub
-
         Protected Overrides Sub RemoveItem(index As Integer)
             Dim old = Me(index) : MyBase.RemoveItem(index) : _attach(old, False)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            Dim old As New List(Of T)(Me) : MyBase.ClearItems()
-            For Each it In old : _attach(it, False) : Next
         End Sub
     End Class
 
     ' Text, Enabled and Visible of tabs, panels and items; a change shows on the ribbon at once.
     Public MustInherit Class RibbonElement
         Private _text As String = "", _enabled As Boolean = True, _visible As Boolean = True
-        Public Property Tag As Object
 
         Public Property Text As String
             Get
@@ -177,10 +167,10 @@ Namespace Global.System.Windows.Forms
             MenuItems = New RibbonList(Of RibbonItem)(Sub(it, added) it.Menu = If(added, owner, Nothing))
         End Sub
 
-        ' Builds the menu afresh from the items, so their current state shows.
+        ' Fills the menu afresh from the items, so their current state shows.
         Friend Sub Show(at As Control, pt As Point)
-            _menu?.Dispose()
-            _menu = New ContextMenuStrip With {.ImageScalingSize = New Size(32, 32)}   ' images fit 32x32
+            If _menu Is Nothing Then _menu = New ContextMenuStrip With {.ImageScalingSize = New Size(32, 32)}   ' images fit 32x32
+            _menu.Items.Clear()
             For Each it In MenuItems
                 Dim mi As ToolStripItem = New ToolStripSeparator
                 Dim b = TryCast(it, RibbonButton)
