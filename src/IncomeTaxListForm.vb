@@ -21,6 +21,8 @@ Public Class IncomeTaxListForm
         ' embedded in it.
         ToolStripSplitButtonExport.Enabled = False
         SplitContainer1.Panel2Collapsed = True
+        ' Mono lays the search box out with no width; keep the designer's width.
+        ToolStripTextBoxSearch.TextBox.MinimumSize = New Size(200, 0)
 
         ' default selected value for combo box in ToolStripSearch
         With ToolStripComboBoxSearch

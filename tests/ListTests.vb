@@ -59,6 +59,8 @@ Public Class ListTests
         OpenList()
         Ui.Run(Sub()
                    Dim list = Forms.IncomeTaxListForm
+                   ' The box must be wide enough to type into.
+                   Assert.Equal(200, list.ToolStripTextBoxSearch.TextBox.Width)
                    list.ToolStripComboBoxSearch.SelectedIndex = 2
                    list.ToolStripTextBoxSearch.Text = "maju"
                    list.ToolStripButtonSearch.PerformClick()
