@@ -89,9 +89,10 @@ Public Class IncomeTaxInputForm
                     ' checkbox column, the file name and an empty status. For example "a.pdf"
                     ' gives {"", "a.pdf", ""}.
                     Dim str = "," + Path.GetFileName(files) + ","
-                    ' SubItems(1) holds the bare file name, which Remove, Save and
-                    ' StatusDescription all match against.
+                    ' SubItems(1) holds the bare file name, which StatusDescription matches
+                    ' against; the Tag keeps the full path that Remove and Save look for.
                     Dim it As New ListViewItem(str.Split(","))
+                    it.Tag = files
                     ListView1.Items.Add(it)
                 End If
             Next
@@ -106,9 +107,8 @@ Public Class IncomeTaxInputForm
             With ListView1
                 For Each item As ListViewItem In .CheckedItems
                     For i As Integer = 0 To listFiles.Count - 1
-                        ' The full path in listFiles is found by its ending separator and name.
-                        ' Only the first match is removed.
-                        If listFiles(i).Contains(Path.DirectorySeparatorChar & item.SubItems(1).Text) Then
+                        ' The row's own full path, kept in its Tag, is removed from listFiles.
+                        If listFiles(i) = item.Tag Then
                             listFiles.RemoveAt(i)
                             Exit For
                         End If
@@ -160,7 +160,7 @@ Public Class IncomeTaxInputForm
             If cnt > 0 Then
                 For Each item As ListViewItem In ListView1.CheckedItems
                     For i As Integer = 0 To listFiles.Count - 1
-                        If listFiles(i).Contains(Path.DirectorySeparatorChar & item.SubItems(1).Text) Then
+                        If listFiles(i) = item.Tag Then
                             Dim origin As String = listFiles(i).ToString
                             Dim extensi As String = Path.GetExtension(origin).ToLower
                             Dim filename As String = Path.GetFileName(origin)
@@ -205,6 +205,7 @@ Public Class IncomeTaxInputForm
             ' Clear drops the columns as well as the items, so they are rebuilt each time this
             ' runs.
             .Clear()
+            listFiles.Clear()
             .View = View.Details
             .GridLines = True
             .CheckBoxes = True

@@ -64,6 +64,35 @@ Public Class ImportTests
         Assert.Equal({"b.png: Masalah koneksi ke eFaktur : Internet Connection Error"}, FileStatus())
     End Sub
 
+    ''' <summary>Two files of one name from two folders, and the list after another tab.</summary>
+    <Fact>
+    Public Sub FilesOfOneNameFromTwoFoldersStayApart()
+        OpenInput(Function() Forms.IncomeTaxListForm.FileScanPDFImageToolStripMenuItem)
+        Directory.CreateDirectory(Path.Combine(Folder, "a"))
+        Directory.CreateDirectory(Path.Combine(Folder, "b"))
+        Dim a = QrPng(Invoice("0012612345678"), "a/faktur.png")
+        Dim b = QrPng(Invoice("0012612345679"), "b/faktur.png")
+        AddFiles(a, b)
+        Ui.Run(Sub() Forms.IncomeTaxInputForm.ToolStripButtonSave.PerformClick())
+        ' Each row reads its own file once, so none is found stored already.
+        Assert.Empty(FILE_FAIL)
+        Assert.Equal(2, Count("tbl_faktur"))
+        ' Removing the second row drops its own path, so that file can be added again.
+        Ui.Run(Sub()
+                   Forms.IncomeTaxInputForm.ListView1.Items(0).Checked = False
+                   Forms.IncomeTaxInputForm.ToolStripButtonRemove.PerformClick()
+               End Sub)
+        AddFiles(b)
+        Assert.Equal(2, FileStatus().Length)
+        ' Another tab and back empties the list, and a file can be added again.
+        Ui.Run(Sub()
+                   Forms.IncomeTaxInputForm.TabControl1.SelectedIndex = 1
+                   Forms.IncomeTaxInputForm.TabControl1.SelectedIndex = 0
+               End Sub)
+        AddFiles(a)
+        Assert.Equal({"faktur.png: "}, FileStatus())
+    End Sub
+
     ''' <summary>Each refusal of XmlModule, and an unreadable QR code, in one batch.</summary>
     <Fact>
     Public Sub EachRefusalIsReportedPerFile()
