@@ -11,8 +11,8 @@ Public Class LoginForm
     Private Sub LoginForm_SizeChanged(ByVal sender As Object, _
                                       ByVal e As System.EventArgs) _
                                       Handles Me.SizeChanged
-        Panel1.Location = New Point(Left + (Width - Panel1.Width) \ 2, _
-                                   CInt((Top + (Height - Panel1.Height) \ 2) / 3))
+        Panel1.Location = New Point((Width - Panel1.Width) \ 2, _
+                                   CInt(((Height - Panel1.Height) \ 2) / 3))
     End Sub
 
     ' Handle keyboard [Enter] and [Esc]

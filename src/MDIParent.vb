@@ -1,14 +1,13 @@
 Public Class MDIParent
     ''' <summary>
-    ''' Starts False, so the first Maximize click only switches to the full-screen state without
-    ''' resizing.
+    ''' Starts False, so the first Maximize click switches to the full-screen state.
     ''' </summary>
     Dim FormFullScreenState As Boolean
     Dim tTip As New ToolTip
     Dim mouse_offset As Point
 
     ''' <summary>
-    ''' Toggles between two layouts. Going to full screen only flips the flag and icon. Leaving it
+    ''' Toggles between two layouts. Going to full screen fills the working area. Leaving it
     ''' resizes to the working area minus 545 px, e.g. 1920 wide gives 1375.
     ''' </summary>
     Private Sub FormScreenState()
@@ -20,6 +19,7 @@ Public Class MDIParent
         Else
             FormFullScreenState = True
             PictureBoxMaximize.BackgroundImage = My.Resources.window_split_vertical_16
+            Me.Bounds = Screen.PrimaryScreen.WorkingArea
         End If
 
         ' Order matters: each box is placed 32 px left of the one already moved, so Exit must go

@@ -14,6 +14,19 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub MaximizeFillsTheScreenAndTheLoginPanelStaysInView()
+        StartProgram()
+        Ui.Run(Sub()
+                   Handler(Forms.MDIParent, "PictureBoxMaximize_Click")
+                   Assert.Equal(Screen.PrimaryScreen.WorkingArea, Forms.MDIParent.Bounds)
+                   Dim login = Forms.LoginForm
+                   login.Location = New Point(200, 100)
+                   login.Size = New Size(600, 400)
+                   Assert.True(login.ClientRectangle.Contains(login.Panel1.Bounds), login.Panel1.Bounds.ToString())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrialEndsThirtyDaysAfterAppDate()
         Ui.Run(Sub() Microsoft.Win32.Registry.SetValue(RegistrationModule.HKEY_APP, "AppDate", Date.Today.AddDays(-31).ToString("d")))
         Dim seen = Ui.Shown.Count
