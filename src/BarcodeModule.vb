@@ -7,8 +7,9 @@ Imports ZXing
 Module BarcodeModule
 
     Public Function GetBarcodePath(file As String) As String
-        Dim bmp1 As New Bitmap(file)
-        Return ReadBarcode(bmp1)
+        Using bmp1 As New Bitmap(file)
+            Return ReadBarcode(bmp1)
+        End Using
     End Function
 
     Public Function GetBarcodePdf(file As String) As String
@@ -19,8 +20,9 @@ Module BarcodeModule
             p.ImageOptions.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
             p.ImageOptions.Dpi = 200
 
-            Dim bmp1 As Bitmap = p.ToDrawingImage(1)
-            Return ReadBarcode(bmp1)
+            Using bmp1 As Bitmap = p.ToDrawingImage(1)
+                Return ReadBarcode(bmp1)
+            End Using
         Else
             Return String.Empty
         End If

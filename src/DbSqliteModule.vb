@@ -5,22 +5,23 @@ Module DbSqliteModule
     Private _dt As DataTable
 
     Private Sub DbConnect(cmd As String, sql As String)
-        Dim objConn As New SQLiteConnection()
-        objConn.ConnectionString = "Data Source=" & RegistrationModule.DBPath & GetContent(RegistrationModule.AppPath & "\Data\Data.config") & ";"
-        objConn.Open() 'Open connection
-        Dim objCmd As New SQLiteCommand 'Create a new command
-        objCmd.Connection = objConn
-        objCmd.CommandText = sql                 'Set connection and SQL string
-        If cmd = "select" Then
-            Dim r As SQLiteDataReader = objCmd.ExecuteReader() 'Execute and grab a data reader
-            _dt.Reset()
-            _dt.Load(r)                                        'Load datatable with reader
-        ElseIf cmd = "execute" Then
-            objCmd.ExecuteNonQuery()
-            _dt.Reset()
-        End If
+        Using objConn As New SQLiteConnection()
+            objConn.ConnectionString = "Data Source=" & RegistrationModule.DBPath & GetContent(RegistrationModule.AppPath & "\Data\Data.config") & ";"
+            objConn.Open() 'Open connection
+            Dim objCmd As New SQLiteCommand 'Create a new command
+            objCmd.Connection = objConn
+            objCmd.CommandText = sql                 'Set connection and SQL string
+            If cmd = "select" Then
+                Dim r As SQLiteDataReader = objCmd.ExecuteReader() 'Execute and grab a data reader
+                _dt.Reset()
+                _dt.Load(r)                                        'Load datatable with reader
+            ElseIf cmd = "execute" Then
+                objCmd.ExecuteNonQuery()
+                _dt.Reset()
+            End If
 
-        objConn.Close()
+            objConn.Close()
+        End Using
     End Sub
 
     Private Function FieldAutoType(ByVal fld As String) As String

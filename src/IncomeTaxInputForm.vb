@@ -187,15 +187,15 @@ Public Class IncomeTaxInputForm
                     Application.DoEvents()
                 Next
             End If
+            MessageBox.Show("Proses simpan data telah dilakukan", _
+                            "Simpan Data", _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Information)
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
         Finally
             ' The Finally block runs on every exit from the Try, including the Exit Sub after
             ' LimitRecords and after an exception.
-            MessageBox.Show("Proses simpan data telah dilakukan", _
-                            "Simpan Data", _
-                            MessageBoxButtons.OK, _
-                            MessageBoxIcon.Information)
             Me.Cursor = Cursors.Default
         End Try
     End Sub
@@ -304,12 +304,14 @@ Public Class IncomeTaxInputForm
         End If
         Try
             Dim cam As Camera = DirectCast(ComboBox1.SelectedItem, Camera)
+            If _touch.CurrentCamera IsNot Nothing Then RemoveHandler _touch.CurrentCamera.OnImageCaptured, AddressOf c_OnImageCaptured
             _touch.CurrentCamera = cam
             AddHandler cam.OnImageCaptured, AddressOf c_OnImageCaptured
             ' The overlay matches the capture size and is made transparent, so it draws over the
             ' frame.
             _overlay = New Bitmap(cam.CaptureWidth, cam.CaptureHeight, PixelFormat.Format24bppRgb)
             _overlay.MakeTransparent()
+            RemoveHandler PictureBox1.Paint, AddressOf pictureBox1_Paint
             AddHandler PictureBox1.Paint, AddressOf pictureBox1_Paint
             Timer1.Start()
             PictureBox1.Visible = True
@@ -344,6 +346,7 @@ Public Class IncomeTaxInputForm
         If _touch.CurrentCamera Is Nothing Then Exit Sub
         ' The frame is shown as the background so the user sees the image that was decoded.
         Dim img As Bitmap = _touch.CurrentCamera.GetCurrentImage
+        If PictureBox1.BackgroundImage IsNot Nothing Then PictureBox1.BackgroundImage.Dispose()
         PictureBox1.BackgroundImage = img
         content = ReadBarcode(img)
         If content <> String.Empty Then

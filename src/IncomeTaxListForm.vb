@@ -213,7 +213,7 @@ Public Class IncomeTaxListForm
                 ElseIf .Text = "Alamat" Then
                     sbColX = "alamatPenjual"
                 Else
-                    Return "1=1"
+                    Return " AND 1=1"
                 End If
             End With
 

@@ -69,10 +69,11 @@ Public Class PreviewForm
 
     Private Function GetMeasureWidth(lbl As Label) As Single
 
-        Dim g As Graphics = lbl.CreateGraphics
-        Dim _size As SizeF = g.MeasureString(lbl.Text, lbl.Font)
+        Using g As Graphics = lbl.CreateGraphics
+            Dim _size As SizeF = g.MeasureString(lbl.Text, lbl.Font)
 
-        Return _size.Width
+            Return _size.Width
+        End Using
 
     End Function
 

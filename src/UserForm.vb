@@ -87,6 +87,7 @@ Public Class UserForm
                 .Images.Add(My.Resources.checkbox_unchecked)
                 .Images.Add(My.Resources.checkbox_partial)
             End With
+            If .SmallImageList IsNot Nothing Then .SmallImageList.Dispose()
             .SmallImageList = smallImg
 
             .Columns.Add("", 25)
