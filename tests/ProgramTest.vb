@@ -2,7 +2,6 @@ Imports System.Data.SQLite
 Imports System.Diagnostics
 Imports System.IO
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 
 ''' <summary>
@@ -139,13 +138,12 @@ Public MustInherit Class ProgramTest
 
     Private Shared Function StartServer() As Integer
         Directory.CreateDirectory(ServerFolder)
-        Dim probe As New TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
+        ' A fixed port, so that a URL, and the QR code drawn of it, is the same in every run: ZXing
+        ' can't read back a few of the QR codes that it draws, and no run may meet a new one by chance.
+        Dim port As Integer = 18088
         Dim server = Process.Start(New ProcessStartInfo("mono", "EFakturServer.exe " & port & " " & ServerFolder) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = Bin})
-        server.StandardOutput.ReadLine()
+        If server.StandardOutput.ReadLine() Is Nothing Then Throw New InvalidOperationException("The e-Faktur stand-in can't listen on port " & port & ".")
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                            server.Kill()
                                                            Directory.Delete(ServerFolder, True)
@@ -155,11 +153,12 @@ Public MustInherit Class ProgramTest
 
     ''' <summary>
     ''' Puts an invoice on the server and gives the URL its QR code holds. The invoice is dated in
-    ''' the given month, buys for the given NPWP and has two items.
+    ''' the given month, buys for the given NPWP and has two items. Its number is its id on the
+    ''' server, so that its URL is the same in every run.
     ''' </summary>
     Protected Shared Function Invoice(number As String, Optional buyer As String = CompanyNpwp, Optional tanggal As Date = Nothing) As String
         If tanggal = Nothing Then tanggal = Date.Today
-        Dim id As String = "inv" & Guid.NewGuid().ToString("N")
+        Dim id As String = "inv" & number
         Dim xml = <resValidateFakturPm>
                       <kdJenisTransaksi>01</kdJenisTransaksi>
                       <fgPengganti>0</fgPengganti>

@@ -29,19 +29,27 @@ Friend Module Ui
     Private Function StartThread() As Control
         Dim ready As New ManualResetEvent(False)
         Dim target As Control = Nothing
+        Dim failure As Exception = Nothing
         Dim t As New Thread(Sub()
-                                target = New Control()
-                                target.CreateControl()
-                                Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
-                                AddHandler timer.Tick, AddressOf AnswerDialogs
-                                timer.Start()
-                                ready.Set()
-                                Application.Run()
+                                Try
+                                    target = New Control()
+                                    target.CreateControl()
+                                    Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                    AddHandler timer.Tick, AddressOf AnswerDialogs
+                                    timer.Start()
+                                Catch ex As Exception
+                                    failure = ex
+                                Finally
+                                    ready.Set()
+                                End Try
+                                If failure Is Nothing Then Application.Run()
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
         ready.WaitOne()
+        ' Without a display the thread can't make its control: every test fails now with that error.
+        If failure IsNot Nothing Then Throw New Exception("The forms' thread can't start: " & failure.Message, failure)
         Return target
     End Function
 
