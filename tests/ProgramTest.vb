@@ -32,10 +32,6 @@ Public MustInherit Class ProgramTest
             End Using
         End Using
         Ui.Run(Sub()
-                   ' Forms of an earlier test go; Forms makes new ones when asked.
-                   For Each p In Forms.GetType().GetProperties()
-                       If p.CanWrite Then p.SetValue(Forms, Nothing)
-                   Next
                    USER_NAME = "" : COMPANY_NAME = "" : DATE_PERIOD = ""
                    For Each list In {FILE_PASS, FILE_FAIL, MSG_PASS, MSG_FAIL}
                        list.Clear()
@@ -49,6 +45,16 @@ Public MustInherit Class ProgramTest
                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                        If f.GetType().Assembly Is GetType(MDIParent).Assembly Then f.Dispose()
                    Next
+                   ' The test's forms go, and the dialogs it answered; Forms makes new ones when asked.
+                   ' A closed dialog keeps its owner under Mono, and one left to the finalizers at
+                   ' the end of the run lays that owner out with its fonts already freed.
+                   For Each p In Forms.GetType().GetProperties()
+                       If p.CanWrite Then p.SetValue(Forms, Nothing)
+                   Next
+                   For Each f In Ui.Answered
+                       f.Dispose()
+                   Next
+                   Ui.Answered.Clear()
                End Sub)
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\" & RegistryKey, False)
         Directory.Delete(Folder, True)

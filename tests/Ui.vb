@@ -16,6 +16,8 @@ Friend Module Ui
     ''' A message box with no answer queued gets its first button (OK or Yes).
     ''' </summary>
     Public ReadOnly Answers As New Queue(Of Object)
+    ''' <summary>The message boxes and file dialogs answered, for ProgramTest to dispose.</summary>
+    Public ReadOnly Answered As New List(Of Form)
 
     Private ReadOnly Marshal As Control = StartThread()
 
@@ -102,6 +104,7 @@ Friend Module Ui
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If (f.GetType().Name = "MessageBoxForm" Or f.GetType().Name = "DialogForm") AndAlso f.Visible Then Answered.Add(f)
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                 SyncLock Shown
