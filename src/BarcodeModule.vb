@@ -7,8 +7,8 @@ Imports ZXing
 Module BarcodeModule
 
     Public Function GetBarcodePath(file As String) As String
-        Using bmp1 As New Bitmap(file)
-            Return ReadBarcode(bmp1)
+        Using bmp As New Bitmap(file)
+            Return ReadBarcode(bmp)
         End Using
     End Function
 
@@ -20,8 +20,8 @@ Module BarcodeModule
             p.ImageOptions.ImageFormat = System.Drawing.Imaging.ImageFormat.Png
             p.ImageOptions.Dpi = 200
 
-            Using bmp1 As Bitmap = p.ToDrawingImage(1)
-                Return ReadBarcode(bmp1)
+            Using bmp As Bitmap = p.ToDrawingImage(1)
+                Return ReadBarcode(bmp)
             End Using
         Else
             Return String.Empty

@@ -151,7 +151,7 @@ Public Class IncomeTaxInputForm
     End Function
 
     Private Sub ToolStripButtonSave_Click(sender As Object, e As EventArgs) Handles ToolStripButtonSave.Click
-        Dim arcode As String = ""
+        Dim qrcode As String = ""
         Try
             Me.Cursor = Cursors.AppStarting
             Dim cnt As Integer = ListView1.CheckedItems.Count
@@ -166,16 +166,16 @@ Public Class IncomeTaxInputForm
                             Dim filename As String = Path.GetFileName(origin)
                             ' Reset for each file so a failed read cannot reuse the previous
                             ' file's code.
-                            arcode = ""
+                            qrcode = ""
                             If extensi = ".png" Or extensi = ".jpg" Then
-                                arcode = GetBarcodePath(origin)
+                                qrcode = GetBarcodePath(origin)
                             ElseIf extensi = ".pdf" Then
-                                arcode = GetBarcodePdf(origin)
+                                qrcode = GetBarcodePdf(origin)
                             End If
-                            If arcode = "" Then
+                            If qrcode = "" Then
                                 MSG_FAIL.Add(origin & " ==> QRCode tidak terbaca")
                             Else
-                                ParseXml(arcode, filename)
+                                ParseXml(qrcode, filename)
                             End If
                         End If
                     Next

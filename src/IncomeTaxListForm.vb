@@ -187,15 +187,15 @@ Public Class IncomeTaxListForm
         Dim searchText As String = Replace(ToolStripTextBoxSearch.Text, "'", "''")
 
         If ToolStripComboBoxSearch.Text = "All" Then
-            Dim sbIlkAll() As String = {"kdJenisTransaksi", "fgPengganti", "nomorFaktur", "period_month", "period_year", "tanggalFaktur", _
+            Dim searchColumns() As String = {"kdJenisTransaksi", "fgPengganti", "nomorFaktur", "period_month", "period_year", "tanggalFaktur", _
                                         "npwpPenjual", "namaPenjual", "alamatPenjual", "jumlahDpp", "jumlahPpn", "jumlahPpnBm", "userId", "status"}
 
             Dim sbColX As String = ""
             Dim orWhere As New ArrayList
 
-            For Each row As String In sbIlkAll
-                sbColX &= "[" & row & "] LIKE '%" & searchText & "%' "
-                orWhere.Add("[" & row & "] LIKE '%" & searchText & "%'")
+            For Each column As String In searchColumns
+                sbColX &= "[" & column & "] LIKE '%" & searchText & "%' "
+                orWhere.Add("[" & column & "] LIKE '%" & searchText & "%'")
             Next
 
             ' The parentheses keep the OR chain from splitting the AND with the join condition.
@@ -203,21 +203,21 @@ Public Class IncomeTaxListForm
 
         Else
 
-            Dim sbColX As String = ""
+            Dim searchColumn As String = ""
 
             With ToolStripComboBoxSearch
                 If .Text = "NPWP" Then
-                    sbColX = "npwpPenjual"
+                    searchColumn = "npwpPenjual"
                 ElseIf .Text = "Nama" Then
-                    sbColX = "namaPenjual"
+                    searchColumn = "namaPenjual"
                 ElseIf .Text = "Alamat" Then
-                    sbColX = "alamatPenjual"
+                    searchColumn = "alamatPenjual"
                 Else
                     Return " AND 1=1"
                 End If
             End With
 
-            Return " AND [" & sbColX & "] LIKE '%" & searchText & "%'"
+            Return " AND [" & searchColumn & "] LIKE '%" & searchText & "%'"
 
         End If
     End Function
@@ -542,12 +542,12 @@ Public Class IncomeTaxListForm
     End Sub
 
     Private Sub SelectList(ByVal queryDbAll As String)
-        Dim CoaIds(-1) As String
+        Dim fakturIds(-1) As String
         Dim dtPages As DataTable = DbSLoadDataQuery(queryDbAll)
         For Each row As DataRow In dtPages.Rows
-            Add(Of String)(CoaIds, row(0).ToString)
+            Add(Of String)(fakturIds, row(0).ToString)
         Next
-        Call CheckBoxSelected(CoaIds)
+        Call CheckBoxSelected(fakturIds)
     End Sub
 
     Private Sub ToolStripButtonCancelSelected_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripButtonCancelSelected.Click
@@ -652,31 +652,31 @@ Public Class IncomeTaxListForm
 
         Dim isFakturReplace As String
         Dim faktur_date As Date
-        For i1 As Integer = 0 To dtPages.Rows.Count - 1
-            Dim hdhi As DataRow = dtPages.Rows(i1)
+        For i As Integer = 0 To dtPages.Rows.Count - 1
+            Dim row As DataRow = dtPages.Rows(i)
 
             initSperator = String.Empty
             sbData = New StringBuilder()
 
             ' create line
             sbData.Append(initSperator).Append("FM;")
-            sbData.Append(initSperator).Append(hdhi("kdJenisTransaksi").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("fgPengganti").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("nomorFaktur").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("period_month").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("period_year").ToString & ";")
+            sbData.Append(initSperator).Append(row("kdJenisTransaksi").ToString & ";")
+            sbData.Append(initSperator).Append(row("fgPengganti").ToString & ";")
+            sbData.Append(initSperator).Append(row("nomorFaktur").ToString & ";")
+            sbData.Append(initSperator).Append(row("period_month").ToString & ";")
+            sbData.Append(initSperator).Append(row("period_year").ToString & ";")
 
             ' tanggalFaktur 2016-06-08
-            faktur_date = Date.ParseExact(hdhi("tanggalFaktur"), "yyyy-MM-dd", CultureInfo.CreateSpecificCulture("en-US"))
+            faktur_date = Date.ParseExact(row("tanggalFaktur"), "yyyy-MM-dd", CultureInfo.CreateSpecificCulture("en-US"))
             ' Dates go out as dd/MM/yyyy, so 2016-06-08 becomes 08/06/2016.
             sbData.Append(initSperator).Append(faktur_date.ToString("dd/MM/yyyy") & ";")
 
-            sbData.Append(initSperator).Append(hdhi("npwpPenjual").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("namaPenjual").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("alamatPenjual").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("jumlahDpp").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("jumlahPpn").ToString & ";")
-            sbData.Append(initSperator).Append(hdhi("jumlahPpnBm").ToString & ";")
+            sbData.Append(initSperator).Append(row("npwpPenjual").ToString & ";")
+            sbData.Append(initSperator).Append(row("namaPenjual").ToString & ";")
+            sbData.Append(initSperator).Append(row("alamatPenjual").ToString & ";")
+            sbData.Append(initSperator).Append(row("jumlahDpp").ToString & ";")
+            sbData.Append(initSperator).Append(row("jumlahPpn").ToString & ";")
+            sbData.Append(initSperator).Append(row("jumlahPpnBm").ToString & ";")
 
             sbData.Append(initSperator).Append("1") 'IS_CREDITABLE
 

@@ -253,8 +253,8 @@ Public Class PreviewForm
 
         Dim hargaTotal_, diskon_, dpp_, ppn_, tarifppnbm_, ppnbm_ As Double
         Dim iRow_ As Integer
-        Dim nama, hargasatuan, jumlahbarang, hargatotal, fdiskon, dpp, ppn As List(Of String)
-        Dim tarifPpnbm As List(Of String), dppnbm As List(Of String)
+        Dim nama, hargasatuan, jumlahbarang, hargatotal, diskon, dpp, ppn As List(Of String)
+        Dim tarifPpnbm As List(Of String), ppnbm As List(Of String)
 
         hargaTotal_ = 0 : diskon_ = 0 : dpp_ = 0 : ppn_ = 0 : tarifppnbm_ = 0 : ppnbm_ = 0
 
@@ -264,11 +264,11 @@ Public Class PreviewForm
         hargasatuan = New List(Of String)
         jumlahbarang = New List(Of String)
         hargatotal = New List(Of String)
-        fdiskon = New List(Of String)
+        diskon = New List(Of String)
         dpp = New List(Of String)
         ppn = New List(Of String)
         tarifPpnbm = New List(Of String)
-        dppnbm = New List(Of String)
+        ppnbm = New List(Of String)
 
         For Each dr As Object In arrFakturTr
 
@@ -278,11 +278,11 @@ Public Class PreviewForm
             hargasatuan.Add(dr.hargaSatuan)
             jumlahbarang.Add(dr.jumlahBarang)
             hargatotal.Add(dr.hargaTotal)
-            fdiskon.Add(dr.diskon)
+            diskon.Add(dr.diskon)
             dpp.Add(dr.dpp)
             ppn.Add(dr.ppn)
             tarifPpnbm.Add(dr.tarifPpnbm)
-            dppnbm.Add(dr.ppnbm)
+            ppnbm.Add(dr.ppnbm)
 
         Next
 
@@ -301,7 +301,7 @@ Public Class PreviewForm
             For j = 0 To iCol - 1
                 If (i = 0) Then arrFaktur(i, j + 1) = j + 1
                 If (i = 1) Then arrFaktur(i, j + 1) = nama(j) & vbNewLine & "Rp " & FormatThousandSeparator(hargasatuan(j)) & " x " & jumlahbarang(j)
-                If (i = 2) Then arrFaktur(i, j + 1) = hargatotal(j) : hargaTotal_ += Convert.ToDouble(hargatotal(j)) : diskon_ += Convert.ToDouble(fdiskon(j)) : dpp_ += Convert.ToDouble(dpp(j)) : ppn_ += Convert.ToDouble(ppn(j)) : tarifppnbm_ += Convert.ToDouble(tarifPpnbm(j)) : ppnbm_ += Convert.ToDouble(dppnbm(j))
+                If (i = 2) Then arrFaktur(i, j + 1) = hargatotal(j) : hargaTotal_ += Convert.ToDouble(hargatotal(j)) : diskon_ += Convert.ToDouble(diskon(j)) : dpp_ += Convert.ToDouble(dpp(j)) : ppn_ += Convert.ToDouble(ppn(j)) : tarifppnbm_ += Convert.ToDouble(tarifPpnbm(j)) : ppnbm_ += Convert.ToDouble(ppnbm(j))
             Next
         Next
 

@@ -95,10 +95,10 @@ Public Class UserForm
             .Columns.Add("Username", 200, HorizontalAlignment.Left)
             .Columns.Add("Full Name", 300, HorizontalAlignment.Left)
 
-            Dim zbiranQuery(,) As String = {{"ID", "1", "<>"}}
+            Dim whereQuery(,) As String = {{"ID", "1", "<>"}}
 
             ' Load data from database
-            Dim dt As DataTable = DbSqliteModule.DbLoadData(tblName, zbiranQuery)
+            Dim dt As DataTable = DbSqliteModule.DbLoadData(tblName, whereQuery)
             For Each row As DataRow In dt.Rows
                 Dim ItemListView As New ListViewItem(row(0).ToString)
                 ItemListView.SubItems.Add(row(1).ToString)
@@ -115,18 +115,18 @@ Public Class UserForm
     Private Sub SaveData()
         If Not (blnEdit) Then
             ' insert query
-            Dim zbiranQuery(,) As String = {{"username", txtUsername.Text}, _
+            Dim dataQuery(,) As String = {{"username", txtUsername.Text}, _
                                             {"fullname", txtFullname.Text}, _
                                             {"password", EncodeBase64(txtPassword.Text)}}
-            DbInsert(tblName, zbiranQuery)
+            DbInsert(tblName, dataQuery)
 
         Else
             ' update query
-            Dim zbiranQuery(,) As String = {{"username", txtUsername.Text}, _
+            Dim dataQuery(,) As String = {{"username", txtUsername.Text}, _
                                             {"fullname", txtFullname.Text}, _
                                             {"password", EncodeBase64(txtPassword.Text)}}
             Dim whereQuery(,) As String = {{"ID", Hold_ID}}
-            DbUpdate(tblName, zbiranQuery, whereQuery)
+            DbUpdate(tblName, dataQuery, whereQuery)
 
         End If
 
@@ -138,8 +138,8 @@ Public Class UserForm
     '==========================================================================================
 
     Private Function FindItem(ByVal strText As String)
-        Dim zbiranQuery(,) As String = {{"username", strText}}
-        Dim dt As DataTable = DbLoadData(tblName, zbiranQuery)
+        Dim whereQuery(,) As String = {{"username", strText}}
+        Dim dt As DataTable = DbLoadData(tblName, whereQuery)
         FindItem = (dt.Rows.Count > 0)
         Find_ID = If(FindItem, dt.Rows(0).Item("ID").ToString, "")
     End Function
