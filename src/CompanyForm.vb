@@ -7,8 +7,7 @@ Public Class CompanyForm
 
     Private Sub CompanyForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'a. Dapatkan data
-        Dim frmData As String(,) = Nothing
-        frmData = DbSqliteModule.DbGetData(tblName, {"name", "npwp", "address"}, Nothing)
+        Dim frmData As String(,) = DbSqliteModule.DbGetData(tblName, {"name", "npwp", "address"}, Nothing)
         ' Nothing returned means no record yet, so the fields open for a first entry.
         If frmData IsNot Nothing Then : getFields(frmData) : setFields() : setButtonSave(False)
         Else : setButtonSave(True) : End If
@@ -84,10 +83,10 @@ Public Class CompanyForm
     Private Function validationData()
         Dim isError As Boolean = False : Dim specMsg As String = "Silahkan isi"
         ErrorProvider1.Clear()
-        If (txtName.Text.ToString.Trim = String.Empty) Then ErrorProvider1.SetError(txtName, specMsg & " nama perusahaan wajib pajak") : isError = True
+        If (txtName.Text.Trim = String.Empty) Then ErrorProvider1.SetError(txtName, specMsg & " nama perusahaan wajib pajak") : isError = True
         ' MaskCompleted needs all 15 digits of the mask.
         If Not (txtNPWP.MaskCompleted()) Then ErrorProvider1.SetError(txtNPWP, specMsg & "/lengkapi NPWP perusahaan wajib pajak") : isError = True
-        If (txtAddr.Text.ToString.Trim = String.Empty) Then ErrorProvider1.SetError(txtAddr, specMsg & " alamat perusahaan wajib pajak") : isError = True
+        If (txtAddr.Text.Trim = String.Empty) Then ErrorProvider1.SetError(txtAddr, specMsg & " alamat perusahaan wajib pajak") : isError = True
         Return isError
     End Function
 

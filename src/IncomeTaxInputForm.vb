@@ -209,12 +209,11 @@ Public Class IncomeTaxInputForm
             .View = View.Details
             .GridLines = True
             .CheckBoxes = True
-            Dim ls As New ImageList
-            With ls
+            Dim imgList As New ImageList
+            With imgList
                 .ImageSize = New Size(13, 13)
                 .ColorDepth = ColorDepth.Depth8Bit
             End With
-            Dim imgList As ImageList = ls
             ' The order of these images fixes the indices 0 checked, 1 unchecked and 2 partial
             ' that the header logic relies on.
             imgList.Images.Add(My.Resources.checkbox_checked)

@@ -190,11 +190,9 @@ Public Class IncomeTaxListForm
             Dim searchColumns() As String = {"kdJenisTransaksi", "fgPengganti", "nomorFaktur", "period_month", "period_year", "tanggalFaktur", _
                                         "npwpPenjual", "namaPenjual", "alamatPenjual", "jumlahDpp", "jumlahPpn", "jumlahPpnBm", "userId", "status"}
 
-            Dim sbColX As String = ""
             Dim orWhere As New ArrayList
 
             For Each column As String In searchColumns
-                sbColX &= "[" & column & "] LIKE '%" & searchText & "%' "
                 orWhere.Add("[" & column & "] LIKE '%" & searchText & "%'")
             Next
 
@@ -560,7 +558,7 @@ Public Class IncomeTaxListForm
 
     Private Sub CheckBoxSelected(ByVal arr() As String, Optional ByVal bol As Boolean = True)
         For Each item As ListViewItem In ListView1.Items
-            If ArrayExists(arr.ToArray(), item.Text) Then
+            If ArrayExists(arr, item.Text) Then
                 item.Checked = bol
             End If
         Next
@@ -650,7 +648,6 @@ Public Class IncomeTaxListForm
         ' enabled only while SelectedListRows is non-empty.
         Dim dtPages As DataTable = DbSLoadDataQuery(sql)
 
-        Dim isFakturReplace As String
         Dim faktur_date As Date
         For i As Integer = 0 To dtPages.Rows.Count - 1
             Dim row As DataRow = dtPages.Rows(i)
@@ -738,7 +735,7 @@ Public Class IncomeTaxListForm
                            "jumlahPpn", "jumlahPpnBm"}
 
                 ' create table excel
-                sql = "SELECT " & String.Join(",", tblColX.ToArray) & " FROM [tbl_faktur], [faktur_pm]" & _
+                sql = "SELECT " & String.Join(",", tblColX) & " FROM [tbl_faktur], [faktur_pm]" & _
                               " WHERE [tbl_faktur].[fakturId]=[faktur_pm].[ID] AND [faktur_pm].[ID] IN (" & String.Join(",", SelectedListRows.ToArray) & ")"
                 dtPages = DbSLoadDataQuery(sql)
 

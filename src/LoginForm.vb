@@ -53,7 +53,6 @@ Public Class LoginForm
     Private Sub MandatoryPeriod()
         Dim table As String = "tbl_period"
         Dim period(,) As String
-        ReDim period(-1, -1)
 
         Dim month As String
         Dim year As String
@@ -66,13 +65,11 @@ Public Class LoginForm
         Else
             month = Date.Now.Month
             year = Date.Now.Year
-            Dim datas(,) As String
-            ReDim datas(1, 1)
-            datas(0, 0) = "month"
-            datas(0, 1) = month
-            datas(1, 0) = "year"
-            datas(1, 1) = year
-            period = datas
+            ReDim period(1, 1)
+            period(0, 0) = "month"
+            period(0, 1) = month
+            period(1, 0) = "year"
+            period(1, 1) = year
             DbInsert(table, period)
         End If
 

@@ -381,7 +381,7 @@ Public Class PreviewForm
     Private Function TLP_Trans(ByVal valDetail As String(,), ByVal valTotal As String(,)) As TableLayoutPanel
 
         Dim tlp As New TableLayoutPanel
-        Dim intColumnWidth, intRowWidth As Integer
+        Dim intRowWidth As Integer
         Dim int_col, int_row, i, j As Integer
 
         With tlp
@@ -433,8 +433,6 @@ Public Class PreviewForm
                     End If
                 Next
             Next
-
-            intColumnWidth = .RowCount
 
             .AutoSize = True
 

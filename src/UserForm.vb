@@ -152,17 +152,17 @@ Public Class UserForm
         Dim msg As String = "Silahkan isi"
         ErrorProvider1.Clear()
         ValidData = False
-        If (txtUsername.Text.ToString.Trim = String.Empty) Then
+        If (txtUsername.Text.Trim = String.Empty) Then
             ErrorProvider1.SetError(txtUsername, msg & " username")
             ValidData = True
         End If
 
-        If (txtFullname.Text.ToString.Trim = String.Empty) Then
+        If (txtFullname.Text.Trim = String.Empty) Then
             ErrorProvider1.SetError(txtFullname, msg & " nama lengkap")
             ValidData = True
         End If
 
-        If (txtPassword.Text.ToString.Trim = String.Empty) Then
+        If (txtPassword.Text.Trim = String.Empty) Then
             ErrorProvider1.SetError(txtPassword, msg & " password")
             ValidData = True
         End If

@@ -166,9 +166,7 @@ Module XmlModule
     ''' An empty result tells ParseXml the URL was invalid.
     ''' </summary>
     Private Function GetXml(ByVal url As String, ByVal filename As String) As String
-        Dim xmlResult As String = String.Empty
-        xmlResult = GetContent(url)
-        Return xmlResult
+        Return GetContent(url)
     End Function
 
     ''' <summary>
