@@ -104,8 +104,8 @@ Friend Module Ui
 
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If (f.GetType().Name = "MessageBoxForm" Or f.GetType().Name = "DialogForm") AndAlso f.Visible Then Answered.Add(f)
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Answered.Add(f)
                 Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                 SyncLock Shown
                     Shown.Add(f.Text & "|" & text)
@@ -114,6 +114,7 @@ Friend Module Ui
                 Dim wanted = If(Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is DialogResult, Answers.Dequeue(), buttons(0).DialogResult)
                 buttons.First(Function(b) b.DialogResult = CType(wanted, DialogResult)).PerformClick()
             ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                Answered.Add(f)
                 Dim fileName = f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                 If Answers.Count > 0 AndAlso TypeOf Answers.Peek() Is String Then
                     fileName.Text = CStr(Answers.Dequeue())
