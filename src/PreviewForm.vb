@@ -85,11 +85,11 @@ Public Class PreviewForm
         Dim iWidth As Integer = tlp.Width - (Label8.Width + Label11.Width) - 24
         Dim intString As Integer = GetMeasureWidth(lbl) - lbl.Margin.Left * 2
         ' Example: 900 px of text in 440 px gives 3 lines and a height of 42 px. A single line
-        ' keeps the designer's 13 px.
+        ' gets 14 px, as a 13 px label draws no text.
         Dim intRow As Integer = Math.Ceiling(intString / iWidth)
 
         lbl.Width = iWidth
-        lbl.Height = If(intRow > 1, intRow * 14, 13)
+        lbl.Height = If(intRow > 1, intRow * 14, 14)
         tlp.AutoSize = True
 
     End Sub
@@ -426,10 +426,10 @@ Public Class PreviewForm
                         .RowCount += 1
                         .RowStyles.Add(New RowStyle(SizeType.AutoSize))
                         .Controls.Add(AddLabelMerge("lbl" & i & j, valTotal.GetValue(i, j)), i, j + intRowWidth)
-                        ' The caption spans columns 0 and 1.
+                        ' The caption spans columns 0 and 1, so the amount goes in column 2.
                         .SetColumnSpan(.GetControlFromPosition(0, j + intRowWidth), 2)
                     Else
-                        .Controls.Add(AddLabelNumber("lbl" & i & j, valTotal.GetValue(i, j), 0), i, j + intRowWidth)
+                        .Controls.Add(AddLabelNumber("lbl" & i & j, valTotal.GetValue(i, j), 0), i + 1, j + intRowWidth)
                     End If
                 Next
             Next

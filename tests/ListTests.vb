@@ -128,18 +128,24 @@ Public Class ListTests
                    Assert.Equal("010.001-26.12345679", preview.LabelCode.Text)
                    Assert.Equal("PT SUMBER JAYA", preview.LabelSellerName.Text)
                    Assert.Equal("02.345.678.9-012.000", preview.LabelSellerNPWP.Text)
-                   Dim texts = AllTexts(preview)
+                   Dim controls = AllControls(preview)
+                   Dim texts = controls.Select(Function(c) c.Text).ToList()
                    Assert.Contains("KERTAS A4" & vbNewLine & "Rp 50.000 x 20", texts)
                    Assert.Contains("1.500.000", texts)
+                   ' The amount stands beside its caption, and a one-line address is high enough to draw.
+                   Dim caption = controls.First(Function(c) c.Text = "Harga Jual / Penggantian")
+                   Dim table = CType(caption.Parent, TableLayoutPanel)
+                   Assert.Equal("1.500.000", table.GetControlFromPosition(2, table.GetPositionFromControl(caption).Row)?.Text)
+                   Assert.All({preview.LabelSellerAddress, preview.LabelBuyerAddress}, Sub(l) Assert.True(l.Height > l.Font.Height))
                End Sub)
     End Sub
 
-    Private Shared Function AllTexts(control As Control) As List(Of String)
-        Dim texts As New List(Of String) From {control.Text}
+    Private Shared Function AllControls(control As Control) As List(Of Control)
+        Dim controls As New List(Of Control) From {control}
         For Each child As Control In control.Controls
-            texts.AddRange(AllTexts(child))
+            controls.AddRange(AllControls(child))
         Next
-        Return texts
+        Return controls
     End Function
 
     <Fact>
