@@ -166,6 +166,7 @@ Public Module FunctionModule
                 member.Visible = (value = "Show")
             Case Else
                 member.Text = value
+                member.Visible = True
         End Select
     End Sub
 

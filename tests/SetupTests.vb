@@ -46,6 +46,7 @@ Public Class SetupTests
                    form.txtAddr.Text = "JAKARTA"
                    form.ToolStripButtonSave.PerformClick()
                    Assert.Equal("PT CONTOH MAKMUR", Forms.MDIParent.ToolStripStatusLabelCompany.Text)
+                   Assert.True(Forms.MDIParent.ToolStripStatusLabelCompany.Visible)
                    Assert.False(form.txtName.Enabled)
                    form.ToolStripButtonUpdate.PerformClick()
                    form.txtAddr.Text = "JL. MAS'UD BANDUNG"
